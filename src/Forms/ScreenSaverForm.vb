@@ -277,6 +277,9 @@ Partial Public Class ScreenSaverForm
         SourceBitmap = New Bitmap(myBounds.Width, myBounds.Height, Imaging.PixelFormat.Format32bppArgb)
         Dim tmpGraph As Graphics = Graphics.FromImage(SourceBitmap)
         Using tmpGraph
+            ' libgdiplus leaves a new bitmap at 0 DPI, where GDI+ gives it the screen's; Init sizes
+            ' the photos from it.
+            SourceBitmap.SetResolution(tmpGraph.DpiX, tmpGraph.DpiY)
             tmpGraph.CopyFromScreen(myBounds.X, myBounds.Y, 0, 0, myBounds.Size, CopyPixelOperation.SourceCopy)
         End Using
 

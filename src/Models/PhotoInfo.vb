@@ -111,10 +111,9 @@ Public Class PhotoInfo
         Dim NewWidth As Integer = Fix((SWidth * Scale))
         Dim NewHeight As Integer = Fix((SHeight * Scale))
 
-        ' Even though jpg displays don't support transparency,
-        ' it seems more efficient to create 24-bit DIBs so GDI+
-        ' doesn't have to do as much work converting to a different color depth
-        Dim Ret As New Bitmap(Width, Height, Imaging.PixelFormat.Format24bppRgb)
+        ' 32-bit ARGB, although jpg has no transparency: libgdiplus crashes the process when
+        ' RotateFlip turns a bitmap of any other pixel format
+        Dim Ret As New Bitmap(Width, Height, Imaging.PixelFormat.Format32bppArgb)
         Using Drawing As Graphics = Graphics.FromImage(Ret)
             SetDrawingQuality(Drawing)
 
@@ -169,7 +168,7 @@ Public Class PhotoInfo
         Else
             Dim intBeginChar As Integer
             Dim intEndChar As Integer
-            intBeginChar = _Filename.LastIndexOf("\") + 1
+            intBeginChar = Math.Max(_Filename.LastIndexOf("\"), _Filename.LastIndexOf(Path.DirectorySeparatorChar)) + 1
             intEndChar = _Filename.LastIndexOf(".")
             If (intBeginChar > -1) AndAlso (intBeginChar < intEndChar) AndAlso (intEndChar > -1) Then
                 _Caption = _Filename.Substring(intBeginChar, intEndChar - intBeginChar)
@@ -217,6 +216,21 @@ Public Class PhotoInfo
         ' Convert the file buffer's contents into an image; release the file buffer
         Dim MyMemoryStream As New MemoryStream(MyFileBuffer)
         ReadImage = Bitmap.FromStream(MyMemoryStream)
+        ' libgdiplus keeps EXIF only for an image read from a file, and in the file's byte order, so
+        ' it is copied from one, big-endian ("MM") Short values turned to the order GDI+ gives.
+        If ReadImage.PropertyIdList.Length = 0 Then
+            Dim BigEndian As Boolean = Text.Encoding.ASCII.GetString(MyFileBuffer, 0, Math.Min(LengthOfFile, 65536)).Contains("Exif" & vbNullChar & vbNullChar & "MM")
+            Using FileImage As Image = Image.FromFile(_Filename)
+                For Each Item As Imaging.PropertyItem In FileImage.PropertyItems
+                    If BigEndian AndAlso Item.Type = 3 Then
+                        For i As Integer = 0 To Item.Len - 2 Step 2
+                            Array.Reverse(Item.Value, i, 2)
+                        Next
+                    End If
+                    ReadImage.SetPropertyItem(Item)
+                Next
+            End Using
+        End If
         MyMemoryStream.Close()
         _SourceBitmap.Target = ReadImage
     End Function
