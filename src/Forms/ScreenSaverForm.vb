@@ -256,8 +256,9 @@ Partial Public Class ScreenSaverForm
             If Not _MouseLocation = e.Location Then
                 Application.Exit()
             End If
-            ' A click without movement also exits.
-            If e.Clicks > 0 Then
+            ' A click without movement also exits. Mono counts a plain move as one click too, so a
+            ' pressed button is what tells a click.
+            If e.Clicks > 0 AndAlso e.Button <> MouseButtons.None Then
                 Application.Exit()
             End If
         End If
