@@ -1,0 +1,129 @@
+Imports System.IO
+Imports System.Reflection
+Imports ValtaVan.Media.Collage.Classes
+Imports ValtaVan.Media.Collage.Forms
+Imports ValtaVan.Media.Collage.Models
+
+Public Class ScreenSaverFormTests
+    Inherits SettingsTest
+
+    ' A started form's worker thread runs until the process ends, so its form is never disposed.
+    Private Shared ReadOnly Started As New List(Of ScreenSaverForm)
+
+    Private Shared Function StartForm(Queue As PhotoQueue) As ScreenSaverForm
+        Dim Form As New ScreenSaverForm(Screen.PrimaryScreen, Queue)
+        Form.Init()
+        Started.Add(Form)
+        WaitWhilePumping(1000)
+        Return Form
+    End Function
+
+    ' The worker thread hands each repaint to this thread, so messages are pumped while waiting.
+    Private Shared Sub WaitWhilePumping(Milliseconds As Integer)
+        Dim Waited As Stopwatch = Stopwatch.StartNew()
+        While Waited.ElapsedMilliseconds < Milliseconds
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
+    ' Paints the form's whole background into a bitmap, as a repaint of the screen does.
+    Private Shared Function Paint(Form As ScreenSaverForm) As Bitmap
+        Dim Result As New Bitmap(Screen.PrimaryScreen.Bounds.Width, Screen.PrimaryScreen.Bounds.Height)
+        Using G As Graphics = Graphics.FromImage(Result)
+            GetType(ScreenSaverForm).GetMethod("OnPaintBackground", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Form, {New PaintEventArgs(G, New Rectangle(Point.Empty, Result.Size))})
+        End Using
+        Return Result
+    End Function
+
+    Private Shared Function IsColor(Pixel As Color, Expected As Color) As Boolean
+        Return Math.Abs(CInt(Pixel.R) - Expected.R) < 40 AndAlso Math.Abs(CInt(Pixel.G) - Expected.G) < 40 AndAlso Math.Abs(CInt(Pixel.B) - Expected.B) < 40
+    End Function
+
+    Private Sub UseRedSidebar(Position As String, BarDrawFormat As String)
+        My.Settings.SidebarColor = "Red"
+        My.Settings.BarOpacity = 255
+        My.Settings.SidebarPosition = Position
+        My.Settings.BarDrawFormat = BarDrawFormat
+        My.Settings.QuoteFormat = "None"
+        My.Settings.Interval = 60
+    End Sub
+
+    <Fact>
+    Public Sub Collage_DropsFramedPhotosTurnedPerOrientation()
+        My.Settings.PhotoPaths = Lines(Path.Combine(DataFolder, "photos"))
+        My.Settings.Interval = 0
+        Dim Queue As New PhotoQueue
+        Dim Form As ScreenSaverForm = StartForm(Queue)
+
+        ' Frames are held only weakly by their photos, so each is kept here once seen.
+        Dim Frames As New Dictionary(Of String, Bitmap)
+        Dim Waited As Stopwatch = Stopwatch.StartNew()
+        While Frames.Count < Queue.PhotoCount AndAlso Waited.ElapsedMilliseconds < 20000
+            WaitWhilePumping(100)
+            Dim Photo As PhotoInfo = Queue.GetNextImage()
+            Dim Frame As Bitmap = Photo.WorkingBitmap
+            If Frame IsNot Nothing Then Frames(Path.GetFileName(Photo.Filename)) = Frame
+        End While
+        Assert.Equal(Queue.PhotoCount, Frames.Count)
+
+        ' turned.jpg is black above white, with Orientation 6: turned, the black stands on the right.
+        Dim Turned As Bitmap = Frames("turned.jpg")
+        Assert.True(IsColor(Turned.GetPixel(Turned.Width \ 4, Turned.Height * 2 \ 5), Color.White))
+        Assert.True(IsColor(Turned.GetPixel(Turned.Width * 3 \ 4, Turned.Height * 2 \ 5), Color.Black))
+
+        Dim Desktop As Bitmap = Form.GetBackgroundImage()
+        Dim Pile As Bitmap = Form.GetCurrentImage()
+        Dim Changed As Boolean = False
+        For X As Integer = 0 To Pile.Width - 1 Step 16
+            For Y As Integer = 0 To Pile.Height - 1 Step 16
+                If Pile.GetPixel(X, Y) <> Desktop.GetPixel(X, Y) Then Changed = True
+            Next
+        Next
+        Assert.True(Changed)
+    End Sub
+
+    <Theory>
+    <InlineData("Right", "All")>
+    <InlineData("Left", "All")>
+    <InlineData("Right", "None")>
+    Public Sub Sidebar_DrawsOnItsSideWithTheClock(Position As String, BarDrawFormat As String)
+        UseRedSidebar(Position, BarDrawFormat)
+        My.Settings.PhotoPaths = Lines(Path.Combine(DataFolder, "photos"))
+        Dim Painted As Bitmap = Paint(StartForm(New PhotoQueue))
+
+        Dim Width As Integer = Painted.Width
+        Dim Left As Integer = If(Position = "Left", 0, Width - 300)
+        Dim Shown As Boolean = BarDrawFormat <> "None"
+        Assert.Equal(Shown, IsColor(Painted.GetPixel(Left + 150, 50), Color.Red))
+        Assert.False(IsColor(Painted.GetPixel(Width - Left - 150, 50), Color.Red))
+
+        Dim ClockPixels As Integer = 0
+        For X As Integer = Left To Left + 299 Step 2
+            For Y As Integer = Painted.Height - 200 To Painted.Height - 1 Step 2
+                If IsColor(Painted.GetPixel(X, Y), Color.White) Then ClockPixels += 1
+            Next
+        Next
+        Assert.Equal(Shown, ClockPixels > 0)
+    End Sub
+
+    <Theory>
+    <InlineData(False, False, False, True)>
+    <InlineData(True, False, False, False)>
+    <InlineData(True, True, False, True)>
+    <InlineData(True, False, True, True)>
+    Public Sub Dimming_FollowsPhotosDimScreenAndAllBlacksMode(WithPhotos As Boolean, DimScreen As Boolean, AllBlacksMode As Boolean, Dimmed As Boolean)
+        UseRedSidebar("Right", "None")
+        My.Settings.PhotoPaths = If(WithPhotos, Lines(Path.Combine(DataFolder, "photos")), Nothing)
+        My.Settings.DimScreen = DimScreen
+        My.Settings.AllBlacksMode = AllBlacksMode
+        Dim Painted As Bitmap = Paint(StartForm(New PhotoQueue))
+
+        Assert.Equal(Dimmed, IsColor(Painted.GetPixel(10, 10), Color.Red))
+        ' The All Blacks image stands 50 px in from the side away from the sidebar.
+        Dim Image As Bitmap = My.Resources.AllBlacks
+        Dim Center As Color = Painted.GetPixel(50 + Image.Width \ 2, Painted.Height \ 2)
+        Assert.Equal(AllBlacksMode, Center = Image.GetPixel(Image.Width \ 2, Image.Height \ 2) AndAlso Not IsColor(Center, Color.Red))
+    End Sub
+
+End Class
