@@ -107,6 +107,25 @@ Public Class ScreenSaverFormTests
         Assert.Equal(Shown, ClockPixels > 0)
     End Sub
 
+    <Fact>
+    Public Sub Sidebar_DrawsTheInfoTextInItsFontColor()
+        UseRedSidebar("Right", "All")
+        My.Settings.QuoteFormat = "Custom Quotes"
+        My.Settings.AdditionalQuotes = "None"
+        My.Settings.CustomQuotes = Lines("Carpe diem|Horace")
+        My.Settings.SidebarInfoFontColor = "Yellow"
+        Program.ReadAllData(False)
+        Dim Painted As Bitmap = Paint(StartForm(New PhotoQueue))
+
+        Dim InfoPixels As Integer = 0
+        For X As Integer = Painted.Width - 300 To Painted.Width - 1
+            For Y As Integer = 100 To 300
+                If IsColor(Painted.GetPixel(X, Y), Color.Yellow) Then InfoPixels += 1
+            Next
+        Next
+        Assert.True(InfoPixels > 0)
+    End Sub
+
     <Theory>
     <InlineData(False, False, False, True)>
     <InlineData(True, False, False, False)>

@@ -678,7 +678,7 @@ Partial Public Class ScreenSaverForm
                                _InfoFormat)
 
 
-            e.Graphics.FillPath(Brushes.White, infoPath)
+            e.Graphics.FillPath(infoBrush, infoPath)
 
         Else
             PickNewInformation()
