@@ -51,6 +51,8 @@ Public Class PhotoTests
     <InlineData("turned.jpg", "Date", "2019-07-04")>
     <InlineData("turned.jpg", "None", " ")>
     <InlineData("intel.jpg", "Caption", "Harbour")>
+    <InlineData("../orange.jpg", "Caption", "Orange upside")>
+    <InlineData("../orange.jpg", "Caption + Date", "Orange upside|")>
     <InlineData("sub/plain.jpeg", "Caption", "plain")>
     <InlineData("sub/plain.jpeg", "Date", "")>
     Public Sub Caption_FollowsCaptionFormat(File As String, CaptionFormat As String, Expected As String)

@@ -198,6 +198,7 @@ Public Class PhotoInfo
             Dim bdDecoder As New JpegBitmapDecoder(MyFileStream, BitmapCreateOptions.PreservePixelFormat, BitmapCacheOption.Default)
 
             Dim myBitmapMetadata As BitmapMetadata = DirectCast((bdDecoder.Frames(0).Metadata), BitmapMetadata)
+            _MetaCaption = myBitmapMetadata.Title
 
             Dim DateTaken As DateTime = DateTime.Parse(myBitmapMetadata.DateTaken)
 
@@ -206,8 +207,6 @@ Public Class PhotoInfo
             Catch ex As Exception
                 _DateTaken = DateTaken.ToString("d MMM yyyy")
             End Try
-
-            _MetaCaption = myBitmapMetadata.Title
         Catch ex As Exception
             _DateTaken = String.Empty
         End Try
