@@ -54,7 +54,8 @@ Friend NotInheritable Class Program
             'otherwise, use what's available
             Dim nextChoice As Integer = _MyRandom.Next(0, 2)
 
-            ' With no custom quotes, the built-in list is forced.
+            ' With no built-in quotes, the custom list is chosen; with no custom quotes, the built-in list is forced.
+            If Quotes.Count = 0 Then nextChoice = 0
             If CustomQuotes.Count = 0 Then nextChoice = 1
 
             'Use custom quote

@@ -74,6 +74,20 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
+    Public Sub RandomQuote_WithOnlyCustomQuotes_AlwaysPicksOne_ElseNothing()
+        My.Settings.QuoteFormat = "Custom Quotes"
+        My.Settings.AdditionalQuotes = "None"
+        My.Settings.CustomQuotes = Lines("Carpe diem|Horace", "Know thyself")
+        Program.ReadAllData(False)
+
+        For Draw As Integer = 1 To 50
+            Assert.Contains(Program.RandomQuote, Program.CustomQuotes)
+        Next
+        Program.CustomQuotes.Clear()
+        Assert.Null(Program.RandomQuote)
+    End Sub
+
+    <Fact>
     Public Sub PercentQuotes_LimitsThePoolToTheFrontOfTheShuffledList()
         My.Settings.QuoteFormat = "Built-in Quotes"
         My.Settings.AdditionalQuotes = "None"
