@@ -17,9 +17,9 @@ Public Class ModeTests
 
     Private Shared Function Xdotool(Arguments As String) As String
         Dim Tool As Process = Process.Start(New ProcessStartInfo("xdotool", Arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim Output As String = Tool.StandardOutput.ReadToEnd()
-        Tool.WaitForExit()
-        Return Output
+        ' A search with --sync waits for its window; one that never comes is ended after 20 s.
+        If Not Tool.WaitForExit(20000) Then Tool.Kill()
+        Return Tool.StandardOutput.ReadToEnd()
     End Function
 
     <Fact>
@@ -33,7 +33,7 @@ Public Class ModeTests
     <Fact>
     Public Sub UnknownSwitch_ShowsTheInvalidArgumentBox()
         Using Run As Process = Start("ValtaVanMediaCollage.exe", "/x")
-            Assert.NotEqual("", Xdotool("search --name ""Invalid Command Line Argument"""))
+            Assert.NotEqual("", Xdotool("search --sync --name ""Invalid Command Line Argument"""))
             Run.Kill()
         End Using
     End Sub
@@ -41,7 +41,7 @@ Public Class ModeTests
     <Fact>
     Public Sub Desktop_ScreenSelectorCancelEndsTheProgram()
         Using Run As Process = Start("ValtaVanMediaCollage.exe", "/d")
-            Xdotool("search --name ""Screen Selector"" windowfocus --sync key Tab space")
+            Xdotool("search --sync --name ""Screen Selector"" windowfocus --sync key Tab space")
             Assert.True(Run.WaitForExit(10000))
         End Using
     End Sub
@@ -49,7 +49,7 @@ Public Class ModeTests
     <Fact>
     Public Sub Desktop_ShowsTheChosenScreenUntilEscape()
         Using Run As Process = Start("ValtaVanMediaCollage.exe", "/d")
-            Xdotool("search --name ""Screen Selector"" windowfocus --sync key Return")
+            Xdotool("search --sync --name ""Screen Selector"" windowfocus --sync key Return")
             Thread.Sleep(3000)
             Xdotool("mousemove 200 200 sleep 0.5 mousemove 400 400 click 1 key a")
             Assert.False(Run.WaitForExit(2000))

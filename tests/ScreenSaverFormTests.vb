@@ -42,6 +42,8 @@ Public Class ScreenSaverFormTests
 
     Private Sub UseRedSidebar(Position As String, BarDrawFormat As String)
         My.Settings.SidebarColor = "Red"
+        ' No photo, frame or caption is lime, so only the clock can show it.
+        My.Settings.SidebarDateFontColor = "Lime"
         My.Settings.BarOpacity = 255
         My.Settings.SidebarPosition = Position
         My.Settings.BarDrawFormat = BarDrawFormat
@@ -101,7 +103,7 @@ Public Class ScreenSaverFormTests
         Dim ClockPixels As Integer = 0
         For X As Integer = Left To Left + 299 Step 2
             For Y As Integer = Painted.Height - 200 To Painted.Height - 1 Step 2
-                If IsColor(Painted.GetPixel(X, Y), Color.White) Then ClockPixels += 1
+                If IsColor(Painted.GetPixel(X, Y), Color.Lime) Then ClockPixels += 1
             Next
         Next
         Assert.Equal(Shown, ClockPixels > 0)
@@ -139,10 +141,11 @@ Public Class ScreenSaverFormTests
         Dim Painted As Bitmap = Paint(StartForm(New PhotoQueue))
 
         Assert.Equal(Dimmed, IsColor(Painted.GetPixel(10, 10), Color.Red))
-        ' The All Blacks image stands 50 px in from the side away from the sidebar.
+        ' The All Blacks image stands 50 px in from the side away from the sidebar. It counts only
+        ' over the fill, since on an undimmed screen a photo's white frame may stand there.
         Dim Image As Bitmap = My.Resources.AllBlacks
         Dim Center As Color = Painted.GetPixel(50 + Image.Width \ 2, Painted.Height \ 2)
-        Assert.Equal(AllBlacksMode, Center = Image.GetPixel(Image.Width \ 2, Image.Height \ 2) AndAlso Not IsColor(Center, Color.Red))
+        Assert.Equal(AllBlacksMode, Dimmed AndAlso Center = Image.GetPixel(Image.Width \ 2, Image.Height \ 2) AndAlso Not IsColor(Center, Color.Red))
     End Sub
 
 End Class
