@@ -40,6 +40,15 @@ Public Class ScreenSaverFormTests
         Return Math.Abs(CInt(Pixel.R) - Expected.R) < 40 AndAlso Math.Abs(CInt(Pixel.G) - Expected.G) < 40 AndAlso Math.Abs(CInt(Pixel.B) - Expected.B) < 40
     End Function
 
+    Private Shared Function Shows(Painted As Bitmap, Area As Rectangle, Expected As Color) As Boolean
+        For X As Integer = Area.Left To Area.Right - 1
+            For Y As Integer = Area.Top To Area.Bottom - 1
+                If IsColor(Painted.GetPixel(X, Y), Expected) Then Return True
+            Next
+        Next
+        Return False
+    End Function
+
     Private Sub UseRedSidebar(Position As String, BarDrawFormat As String)
         My.Settings.SidebarColor = "Red"
         ' No photo, frame or caption is lime, so only the clock can show it.
@@ -100,13 +109,7 @@ Public Class ScreenSaverFormTests
         Assert.Equal(Shown, IsColor(Painted.GetPixel(Left + 150, 50), Color.Red))
         Assert.False(IsColor(Painted.GetPixel(Width - Left - 150, 50), Color.Red))
 
-        Dim ClockPixels As Integer = 0
-        For X As Integer = Left To Left + 299 Step 2
-            For Y As Integer = Painted.Height - 200 To Painted.Height - 1 Step 2
-                If IsColor(Painted.GetPixel(X, Y), Color.Lime) Then ClockPixels += 1
-            Next
-        Next
-        Assert.Equal(Shown, ClockPixels > 0)
+        Assert.Equal(Shown, Shows(Painted, New Rectangle(Left, Painted.Height - 200, 300, 200), Color.Lime))
     End Sub
 
     <Fact>
@@ -119,13 +122,7 @@ Public Class ScreenSaverFormTests
         Program.ReadAllData(False)
         Dim Painted As Bitmap = Paint(StartForm(New PhotoQueue))
 
-        Dim InfoPixels As Integer = 0
-        For X As Integer = Painted.Width - 300 To Painted.Width - 1
-            For Y As Integer = 100 To 300
-                If IsColor(Painted.GetPixel(X, Y), Color.Yellow) Then InfoPixels += 1
-            Next
-        Next
-        Assert.True(InfoPixels > 0)
+        Assert.True(Shows(Painted, New Rectangle(Painted.Width - 300, 100, 300, 201), Color.Yellow))
     End Sub
 
     <Theory>
