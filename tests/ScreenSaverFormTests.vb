@@ -10,8 +10,9 @@ Public Class ScreenSaverFormTests
     ' A started form's worker thread runs until the process ends, so its form is never disposed.
     Private Shared ReadOnly Started As New List(Of ScreenSaverForm)
 
-    Private Shared Function StartForm(Queue As PhotoQueue) As ScreenSaverForm
+    Private Shared Function StartForm(Queue As PhotoQueue, Optional Random As Random = Nothing) As ScreenSaverForm
         Dim Form As New ScreenSaverForm(Screen.PrimaryScreen, Queue)
+        If Random IsNot Nothing Then GetType(ScreenSaverForm).GetField("_MyRandom", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Form, Random)
         Form.Init()
         Started.Add(Form)
         WaitWhilePumping(1000)
@@ -92,6 +93,24 @@ Public Class ScreenSaverFormTests
             Next
         Next
         Assert.True(Changed)
+    End Sub
+
+    ' Every pick is the highest: the photo goes to the bottom right, tilted 29 degrees.
+    Private Class HighestRandom
+        Inherits Random
+        Public Overrides Function [Next](MaxValue As Integer) As Integer
+            Return MaxValue - 1
+        End Function
+    End Class
+
+    <Fact>
+    Public Sub Collage_DropsATiltedPhotoOnItsChosenSpot()
+        My.Settings.PhotoPaths = Lines(Path.Combine(DataFolder, "photos"))
+        My.Settings.PhotoBackgroundColor = "Lime"
+        My.Settings.Interval = 60
+        Dim Pile As Bitmap = StartForm(New PhotoQueue, New HighestRandom).GetCurrentImage()
+
+        Assert.True(Shows(Pile, New Rectangle(Pile.Width \ 2, Pile.Height \ 2, Pile.Width \ 2, Pile.Height \ 2), Color.Lime))
     End Sub
 
     <Theory>

@@ -430,9 +430,10 @@ Partial Public Class ScreenSaverForm
         Using g2 As Graphics = Graphics.FromImage(_DesktopPhotoPile)
 
             Models.PhotoInfo.SetDrawingQuality(g2)
-            ' RotateTransform pivots on the pile's top-left corner, not on the photo, so a photo
-            ' lands farther from its chosen ImageX/ImageY the farther that spot is from (0,0).
+            ' The photo turns about its own centre, so it stays where ImageX/ImageY put it.
+            g2.TranslateTransform(ImageX + photo.WorkingBitmap.Width \ 2, ImageY + photo.WorkingBitmap.Height \ 2)
             g2.RotateTransform(ImageAngle)
+            g2.TranslateTransform(-(ImageX + photo.WorkingBitmap.Width \ 2), -(ImageY + photo.WorkingBitmap.Height \ 2))
             Dim OpState As CompositingMode = g2.CompositingMode
             g2.CompositingMode = CompositingMode.SourceOver ' SourceCopy faster
 
