@@ -212,7 +212,8 @@ Public Class PhotoInfo
         End Try
         MyFileStream.Close()
 
-        ' Convert the file buffer's contents into an image; release the file buffer
+        ' Convert the file buffer's contents into an image; GDI+ reads the stream for as long as the
+        ' image lives, so the stream is left open
         Dim MyMemoryStream As New MemoryStream(MyFileBuffer)
         ReadImage = Bitmap.FromStream(MyMemoryStream)
         ' libgdiplus keeps EXIF only for an image read from a file, and in the file's byte order, so
@@ -230,7 +231,6 @@ Public Class PhotoInfo
                 Next
             End Using
         End If
-        MyMemoryStream.Close()
         _SourceBitmap.Target = ReadImage
     End Function
     ''' <summary>
