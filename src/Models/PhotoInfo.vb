@@ -36,8 +36,10 @@ Public Class PhotoInfo
 
     Public Property SourceBitmap() As Bitmap
         Get
-            ' A collected source bitmap is read from disk again.
-            If Not _SourceBitmap.IsAlive Then
+            ' A collected source bitmap is read from disk again. The target is held before it is
+            ' checked, so a collection in between cannot turn it into Nothing.
+            Dim Source As Bitmap = _SourceBitmap.Target
+            If Source Is Nothing Then
                 Try
                     Return ReadImage()
                 Catch ex As Exception
@@ -58,7 +60,7 @@ Public Class PhotoInfo
                     End If
                 End Try
             End If
-            Return _SourceBitmap.Target
+            Return Source
         End Get
         Set(ByVal value As Bitmap)
             ReplaceBitmapWeakReference(_SourceBitmap, value)
@@ -237,8 +239,9 @@ Public Class PhotoInfo
     ''' The previous bitmap is disposed, so no caller may keep using it after a replacement.
     ''' </summary>
     Private Sub ReplaceBitmapWeakReference(ByVal weakRef As WeakReference, ByVal newBitmap As Bitmap)
-        If weakRef.IsAlive Then
-            DirectCast(weakRef.Target, Bitmap).Dispose()
+        Dim OldBitmap As Bitmap = weakRef.Target
+        If OldBitmap IsNot Nothing Then
+            OldBitmap.Dispose()
         End If
         weakRef.Target = newBitmap
     End Sub
