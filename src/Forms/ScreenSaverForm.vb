@@ -17,6 +17,12 @@ Partial Public Class ScreenSaverForm
     Private _DesktopPhotoPile As Bitmap
 
     ''' <summary>
+    ''' Held while the pile is drawn on or painted, as GDI+ lets one thread at a time use a bitmap
+    ''' </summary>
+    ''' <remarks></remarks>
+    Private _PileLock As New Object
+
+    ''' <summary>
     ''' Source of photos
     ''' </summary>
     ''' <remarks></remarks>
@@ -305,42 +311,46 @@ Partial Public Class ScreenSaverForm
             ' Every pass, even a failed one, ends in the Finally with a repaint and the sleep.
             ' Nothing leaves the loop, so the thread ends only with the process.
             Try 'Paint next image to the image background
-                Using g As Graphics = Graphics.FromImage(_DesktopPhotoPile)
+                SyncLock _PileLock
+                    Using g As Graphics = Graphics.FromImage(_DesktopPhotoPile)
 
-                    ' Check for reset
-                    If Environment.TickCount - _LastResetTime > _ResetInterval Then
-                        ' Replaces the pile with a fresh copy of the capture and drops every photo
-                        ' drawn so far. The Graphics opened above still targets the old bitmap.
-                        _DesktopPhotoPile = New Bitmap(_DesktopImage)
-                        _LastResetTime = Environment.TickCount
-                    End If
+                        ' Check for reset
+                        If Environment.TickCount - _LastResetTime > _ResetInterval Then
+                            ' Replaces the pile with a fresh copy of the capture and drops every photo
+                            ' drawn so far. The Graphics opened above and the old bitmap are released.
+                            g.Dispose()
+                            _DesktopPhotoPile.Dispose()
+                            _DesktopPhotoPile = New Bitmap(_DesktopImage)
+                            _LastResetTime = Environment.TickCount
+                        End If
 
-                    ' Pick photo
-                    Dim CurrentPhoto As Models.PhotoInfo = _PhotoSource.GetNextImage()
+                        ' Pick photo
+                        Dim CurrentPhoto As Models.PhotoInfo = _PhotoSource.GetNextImage()
 
-                    ' Check for no photo
-                    If CurrentPhoto IsNot Nothing Then
+                        ' Check for no photo
+                        If CurrentPhoto IsNot Nothing Then
 
-                        ' Create snapshot photo
-                        Try
+                            ' Create snapshot photo
+                            Try
 
-                            ' A photo handed out again keeps its WorkingBitmap, so frame and
-                            ' caption are built only once per photo.
-                            If CurrentPhoto.WorkingBitmap Is Nothing Then
-                                CreateSnapshotImage(CurrentPhoto)
-                            End If
+                                ' A photo handed out again keeps its WorkingBitmap, so frame and
+                                ' caption are built only once per photo.
+                                If CurrentPhoto.WorkingBitmap Is Nothing Then
+                                    CreateSnapshotImage(CurrentPhoto)
+                                End If
 
-                            If CurrentPhoto.WorkingBitmap IsNot Nothing Then
-                                DrawImageRotated(CurrentPhoto)
-                            End If
+                                If CurrentPhoto.WorkingBitmap IsNot Nothing Then
+                                    DrawImageRotated(CurrentPhoto)
+                                End If
 
-                        Catch
+                            Catch
 
-                        End Try
+                            End Try
 
-                    End If
+                        End If
 
-                End Using
+                    End Using
+                End SyncLock
 
             Catch ex As Exception
 
@@ -511,10 +521,13 @@ Partial Public Class ScreenSaverForm
     Protected Overrides Sub OnPaintBackground(ByVal e As System.Windows.Forms.PaintEventArgs)
 
         ' Paint background image before printing clock
-        Dim CurrentImage As Bitmap = GetCurrentImage()
-        ' With UserPaint and AllPaintingInWmPaint set, all drawing happens here. The pile goes
-        ' down first and every overlay is drawn over it.
-        e.Graphics.DrawImage(CurrentImage, 0, 0, CurrentImage.Width, CurrentImage.Height)
+        ' The worker thread draws on the pile under the same lock.
+        SyncLock _PileLock
+            Dim CurrentImage As Bitmap = GetCurrentImage()
+            ' With UserPaint and AllPaintingInWmPaint set, all drawing happens here. The pile goes
+            ' down first and every overlay is drawn over it.
+            e.Graphics.DrawImage(CurrentImage, 0, 0, CurrentImage.Width, CurrentImage.Height)
+        End SyncLock
 
         ' Start drawing final layer
         Try
