@@ -460,17 +460,17 @@ Friend NotInheritable Class Program
     Public Shared Sub ConfigureCeilings()
 
         If My.Settings.PercentQuotes <> 100 Then
-            Dim myQuotePercent As Double = My.Settings.PercentQuotes * 0.01
+            Dim myQuotePercent As Double = My.Settings.PercentQuotes
             ' A ceiling of 0 still works while the list has items, because Random.Next(0, 0)
             ' returns 0 and the first item is always chosen.
-            _QuoteCeiling = CInt(Fix(Quotes.Count * myQuotePercent))
+            _QuoteCeiling = CInt(Fix(Quotes.Count * myQuotePercent / 100))
         Else
             _QuoteCeiling = Quotes.Count
         End If
 
         If My.Settings.PercentWords <> 100 Then
-            Dim myPercent As Double = My.Settings.PercentWords * 0.01
-            _WordsCeiling = CInt(Fix(Words.Count * myPercent))
+            Dim myPercent As Double = My.Settings.PercentWords
+            _WordsCeiling = CInt(Fix(Words.Count * myPercent / 100))
         Else
             _WordsCeiling = Words.Count
         End If

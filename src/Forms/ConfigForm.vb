@@ -153,12 +153,12 @@ Public Class ConfigForm
         If nudPercentQuotes.Value = 100 Then
             lblQuote.Text = "Percentage of Quotes (All quotes will be used):"
         Else
-            ' For example, 25% of 200 quotes gives 0.25 * 200 = 50. Fix drops fractions, so 33% of
+            ' For example, 25% of 200 quotes gives 200 * 25 / 100 = 50. Fix drops fractions, so 33% of
             ' 10 quotes shows 3. This also runs during LoadSettings whenever the saved value is
             ' not 100, so Program.Quotes must already be filled.
-            Dim percent As Double = CInt(Fix(nudPercentQuotes.Value)) * 0.01
+            Dim percent As Double = CInt(Fix(nudPercentQuotes.Value))
             Dim count As Integer = 0
-            count = CInt(Fix(Program.Quotes.Count * percent))
+            count = CInt(Fix(Program.Quotes.Count * percent / 100))
             lblQuote.Text = String.Format("Percentage of Quotes ({0} quotes will be used):", count)
         End If
     End Sub
@@ -168,9 +168,9 @@ Public Class ConfigForm
             lblWord.Text = "Percentage of Word Definitions (All words will be used):"
         Else
             ' Same sum as for quotes. 10% of 45 words is 4.5, shown as 4.
-            Dim percent As Double = CInt(Fix(nudPercentWords.Value)) * 0.01
+            Dim percent As Double = CInt(Fix(nudPercentWords.Value))
             Dim count As Integer = 0
-            count = CInt(Fix(Program.Words.Count * percent))
+            count = CInt(Fix(Program.Words.Count * percent / 100))
             lblWord.Text = String.Format("Percentage of Word Definitions ({0} words will be used):", count)
         End If
     End Sub
