@@ -388,7 +388,9 @@ Partial Public Class ScreenSaverForm
 
             Models.PhotoInfo.SetDrawingQuality(gDestination)
             gDestination.Clear(Color.FromName(My.Settings.PhotoBackgroundColor))
-            gDestination.DrawRectangle(New Pen(Brushes.Gray, 3), 0, 0, DestinationImage.Width - 1, DestinationImage.Height - 1)
+            Using FramePen As New Pen(Brushes.Gray, 3)
+                gDestination.DrawRectangle(FramePen, 0, 0, DestinationImage.Width - 1, DestinationImage.Height - 1)
+            End Using
 
             ' EXIF tag 274 is Orientation; 1 (upright) is the default when the tag is missing.
             Dim sorientation As Short = Classes.ExifSupport.GetExifShort(originalPhoto.SourceBitmap, 274, CShort(1))
@@ -406,6 +408,7 @@ Partial Public Class ScreenSaverForm
             End Select
 
             gDestination.DrawImage(SourceImage, _ImageBuffer, _ImageBuffer)
+            SourceImage.Dispose()
             gDestination.DrawRectangle(Pens.LightGray, _ImageBuffer, _ImageBuffer, _ImageWidth - 1, _ImageHeight - 1)
 
             RenderCaption(originalPhoto, TrueImageWidth, gDestination)
@@ -494,6 +497,9 @@ Partial Public Class ScreenSaverForm
             ' captions render somewhat larger than CaptionSize points.
             imageCaption.AddString(originalPhoto.Caption, img.FontFamily, Fix(img.Style), img.Height, imageCaptionRect, _CaptionFormat)
             g.FillPath(captionBrush, imageCaption)
+            img.Dispose()
+            captionBrush.Dispose()
+            imageCaption.Dispose()
 
         End If
 
@@ -631,6 +637,8 @@ Partial Public Class ScreenSaverForm
             e.Graphics.DrawString(DayName, timeDisplayFont, _DrawBrushSidebarDate, _Left + _FontMargin, LeftSidebarLocation)
             e.Graphics.DrawString(Month, timeDisplayFont, _DrawBrushSidebarDate, _Left + _FontMargin, LeftSidebarLocation + 50)
             e.Graphics.DrawString(Time, dateDisplayFont, _DrawBrushSidebarDate, _Left + _FontMargin - 6, LeftSidebarLocation + 90)
+            timeDisplayFont.Dispose()
+            dateDisplayFont.Dispose()
 
         End If
 
@@ -693,6 +701,10 @@ Partial Public Class ScreenSaverForm
 
 
             e.Graphics.FillPath(infoBrush, infoPath)
+            info.Dispose()
+            infoBrush.Dispose()
+            _InfoFormat.Dispose()
+            infoPath.Dispose()
 
         Else
             PickNewInformation()
