@@ -784,9 +784,9 @@ Partial Public Class ScreenSaverForm
 
         ' 24-hour clock with the hour unpadded, e.g. 9:05 or 14:30.
         If truetime.Minute < 10 Then
-            Return String.Format("{0}:0{1}", DateTime.Now.Hour, DateTime.Now.Minute)
+            Return String.Format("{0}:0{1}", truetime.Hour, truetime.Minute)
         Else
-            Return String.Format("{0}:{1}", DateTime.Now.Hour, DateTime.Now.Minute)
+            Return String.Format("{0}:{1}", truetime.Hour, truetime.Minute)
         End If
 
     End Function
