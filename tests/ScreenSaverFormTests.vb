@@ -64,7 +64,8 @@ Public Class ScreenSaverFormTests
     <Fact>
     Public Sub Collage_DropsFramedPhotosTurnedPerOrientation()
         My.Settings.PhotoPaths = Lines(Path.Combine(DataFolder, "photos"))
-        My.Settings.Interval = 0
+        ' With no pause the worker's repaints come so fast that one DoEvents can run for many seconds.
+        My.Settings.Interval = 1
         Dim Queue As New PhotoQueue
         Dim Form As ScreenSaverForm = StartForm(Queue)
 
