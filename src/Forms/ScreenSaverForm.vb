@@ -444,9 +444,10 @@ Partial Public Class ScreenSaverForm
 
             Models.PhotoInfo.SetDrawingQuality(g2)
             ' The photo turns about its own centre, so it stays where ImageX/ImageY put it.
-            g2.TranslateTransform(ImageX + photo.WorkingBitmap.Width \ 2, ImageY + photo.WorkingBitmap.Height \ 2)
+            Dim Pivot As New Point(ImageX + photo.WorkingBitmap.Width \ 2, ImageY + photo.WorkingBitmap.Height \ 2)
+            g2.TranslateTransform(Pivot.X, Pivot.Y)
             g2.RotateTransform(ImageAngle)
-            g2.TranslateTransform(-(ImageX + photo.WorkingBitmap.Width \ 2), -(ImageY + photo.WorkingBitmap.Height \ 2))
+            g2.TranslateTransform(-Pivot.X, -Pivot.Y)
             Dim OpState As CompositingMode = g2.CompositingMode
             g2.CompositingMode = CompositingMode.SourceOver ' SourceCopy faster
 
