@@ -377,11 +377,11 @@ Partial Public Class ScreenSaverForm
 
         ' The frame is one buffer wide on each side, with three extra buffers below for the
         ' caption. At 96 DPI that gives 19+240+19 = 278 wide and 278+57 = 335 high.
-        Dim ImageHeight As Integer = _ImageBuffer + _ImageHeight + _ImageBuffer
+        Dim TrueImageHeight As Integer = _ImageBuffer + _ImageHeight + _ImageBuffer
         Dim TrueImageWidth As Integer = _ImageBuffer + _ImageWidth + _ImageBuffer
-        ImageHeight += _ImageBuffer * 3
+        TrueImageHeight += _ImageBuffer * 3
 
-        Dim DestinationImage As New Bitmap(TrueImageWidth, ImageHeight)
+        Dim DestinationImage As New Bitmap(TrueImageWidth, TrueImageHeight)
         Dim SourceImage As Image = Models.PhotoInfo.ConstrainSize(originalPhoto.SourceBitmap, _ImageWidth, _ImageHeight, True)
 
         Using gDestination As Graphics = Graphics.FromImage(DestinationImage)
@@ -393,12 +393,12 @@ Partial Public Class ScreenSaverForm
             End Using
 
             ' EXIF tag 274 is Orientation; 1 (upright) is the default when the tag is missing.
-            Dim sorientation As Short = Classes.ExifSupport.GetExifShort(originalPhoto.SourceBitmap, 274, CShort(1))
+            Dim orientation As Short = Classes.ExifSupport.GetExifShort(originalPhoto.SourceBitmap, 274, CShort(1))
 
             ' Only 3, 6 and 8 are handled, and the mirrored values 2, 4, 5 and 7 draw as stored.
             ' The turn happens after ConstrainSize, so a 90-degree turn swaps the constrained
             ' width and height inside the frame.
-            Select Case sorientation
+            Select Case orientation
                 Case 3
                     SourceImage.RotateFlip(RotateFlipType.Rotate180FlipNone)
                 Case 6
@@ -476,15 +476,15 @@ Partial Public Class ScreenSaverForm
 
         If Not My.Settings.CaptionFormat.ToLower = "none" Then
 
-            Dim img As Font
+            Dim captionFont As Font
             Try
                 If My.Settings.BoldCaptions Then
-                    img = New Font(My.Settings.CaptionFont, CSng(My.Settings.CaptionSize), FontStyle.Bold)
+                    captionFont = New Font(My.Settings.CaptionFont, CSng(My.Settings.CaptionSize), FontStyle.Bold)
                 Else
-                    img = New Font(My.Settings.CaptionFont, CSng(My.Settings.CaptionSize), FontStyle.Regular)
+                    captionFont = New Font(My.Settings.CaptionFont, CSng(My.Settings.CaptionSize), FontStyle.Regular)
                 End If
             Catch ex As Exception
-                img = New Font("Tahoma", 10, FontStyle.Regular)
+                captionFont = New Font("Tahoma", 10, FontStyle.Regular)
             End Try
 
             ' The caption box starts two buffers below the photo top edge plus the photo height
@@ -496,9 +496,9 @@ Partial Public Class ScreenSaverForm
 
             ' Font.Height is the line spacing in pixels and is passed here as the em size, so
             ' captions render somewhat larger than CaptionSize points.
-            imageCaption.AddString(originalPhoto.Caption, img.FontFamily, Fix(img.Style), img.Height, imageCaptionRect, _CaptionFormat)
+            imageCaption.AddString(originalPhoto.Caption, captionFont.FontFamily, Fix(captionFont.Style), captionFont.Height, imageCaptionRect, _CaptionFormat)
             g.FillPath(captionBrush, imageCaption)
-            img.Dispose()
+            captionFont.Dispose()
             captionBrush.Dispose()
             imageCaption.Dispose()
 
@@ -600,26 +600,26 @@ Partial Public Class ScreenSaverForm
 
         ' The clock block starts 200 px above the bottom. Day, month and time sit at +0, +50 and
         ' +90.
-        Dim LeftSidebarLocation As Integer = _HomeScreen.Bounds.Height - 200
+        Dim ClockTop As Integer = _HomeScreen.Bounds.Height - 200
 
         e.Graphics.FillRectangle(_DrawBrushSidebar, _Left - 20, 0, _Left + 320, _HomeScreen.Bounds.Height)
 
         If My.Settings.ShowClock Then
 
             'draw date
-            Dim timeDisplayFont As Font = Me.Font
             Dim dateDisplayFont As Font = Me.Font
+            Dim timeDisplayFont As Font = Me.Font
             Try
                 ' Day and month use half of SidebarDateSize, and the time uses the full size. The
                 ' fallbacks of 30 and 60 keep that 1:2 ratio.
-                timeDisplayFont = New Font(My.Settings.SidebarDateFont, CInt(My.Settings.SidebarDateSize / 2), FontStyle.Regular)
+                dateDisplayFont = New Font(My.Settings.SidebarDateFont, CInt(My.Settings.SidebarDateSize / 2), FontStyle.Regular)
             Catch ex As Exception
-                timeDisplayFont = New Font("Tahoma", 30, FontStyle.Regular)
+                dateDisplayFont = New Font("Tahoma", 30, FontStyle.Regular)
             End Try
             Try
-                dateDisplayFont = New Font(My.Settings.SidebarDateFont, My.Settings.SidebarDateSize, FontStyle.Regular)
+                timeDisplayFont = New Font(My.Settings.SidebarDateFont, My.Settings.SidebarDateSize, FontStyle.Regular)
             Catch ex As Exception
-                dateDisplayFont = New Font("Tahoma", 60, FontStyle.Regular)
+                timeDisplayFont = New Font("Tahoma", 60, FontStyle.Regular)
             End Try
 
             Dim DayName As String = GetDayName()
@@ -635,11 +635,11 @@ Partial Public Class ScreenSaverForm
             End If
 
             e.Graphics.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias
-            e.Graphics.DrawString(DayName, timeDisplayFont, _DrawBrushSidebarDate, _Left + _FontMargin, LeftSidebarLocation)
-            e.Graphics.DrawString(Month, timeDisplayFont, _DrawBrushSidebarDate, _Left + _FontMargin, LeftSidebarLocation + 50)
-            e.Graphics.DrawString(Time, dateDisplayFont, _DrawBrushSidebarDate, _Left + _FontMargin - 6, LeftSidebarLocation + 90)
-            timeDisplayFont.Dispose()
+            e.Graphics.DrawString(DayName, dateDisplayFont, _DrawBrushSidebarDate, _Left + _FontMargin, ClockTop)
+            e.Graphics.DrawString(Month, dateDisplayFont, _DrawBrushSidebarDate, _Left + _FontMargin, ClockTop + 50)
+            e.Graphics.DrawString(Time, timeDisplayFont, _DrawBrushSidebarDate, _Left + _FontMargin - 6, ClockTop + 90)
             dateDisplayFont.Dispose()
+            timeDisplayFont.Dispose()
 
         End If
 
@@ -676,10 +676,10 @@ Partial Public Class ScreenSaverForm
 
             Dim quoteTop As Integer = 100
 
-            Dim _InfoFormat As New StringFormat()
-            _InfoFormat.Alignment = StringAlignment.Near
-            _InfoFormat.LineAlignment = StringAlignment.Near
-            _InfoFormat.Trimming = StringTrimming.EllipsisCharacter
+            Dim infoFormat As New StringFormat()
+            infoFormat.Alignment = StringAlignment.Near
+            infoFormat.LineAlignment = StringAlignment.Near
+            infoFormat.Trimming = StringTrimming.EllipsisCharacter
 
             Try
                 info = New Font(My.Settings.SidebarFont, CSng(My.Settings.SidebarSize), FontStyle.Regular)
@@ -698,13 +698,13 @@ Partial Public Class ScreenSaverForm
                                info.FontFamily, _
                                Fix(CType(info.Style, Integer)), info.Height, _
                                infoRect, _
-                               _InfoFormat)
+                               infoFormat)
 
 
             e.Graphics.FillPath(infoBrush, infoPath)
             info.Dispose()
             infoBrush.Dispose()
-            _InfoFormat.Dispose()
+            infoFormat.Dispose()
             infoPath.Dispose()
 
         Else
