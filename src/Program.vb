@@ -100,8 +100,7 @@ Friend NotInheritable Class Program
                 If todaysEvents.Count = 0 Then Return Nothing
 
                 Dim myIndex As Integer = _MyRandom.Next(0, todaysEvents.Count)
-                Dim mEvent As DisplayItem = todaysEvents(myIndex)
-                Return mEvent
+                Return todaysEvents(myIndex)
             Else
                 Return Nothing
             End If

@@ -157,8 +157,7 @@ Public Class ConfigForm
             ' 10 quotes shows 3. This also runs during LoadSettings whenever the saved value is
             ' not 100, so Program.Quotes must already be filled.
             Dim percent As Double = CInt(Fix(nudPercentQuotes.Value))
-            Dim count As Integer = 0
-            count = CInt(Fix(Program.Quotes.Count * percent / 100))
+            Dim count As Integer = CInt(Fix(Program.Quotes.Count * percent / 100))
             lblQuote.Text = String.Format("Percentage of Quotes ({0} quotes will be used):", count)
         End If
     End Sub
@@ -169,8 +168,7 @@ Public Class ConfigForm
         Else
             ' Same sum as for quotes. 10% of 45 words is 4.5, shown as 4.
             Dim percent As Double = CInt(Fix(nudPercentWords.Value))
-            Dim count As Integer = 0
-            count = CInt(Fix(Program.Words.Count * percent / 100))
+            Dim count As Integer = CInt(Fix(Program.Words.Count * percent / 100))
             lblWord.Text = String.Format("Percentage of Word Definitions ({0} words will be used):", count)
         End If
     End Sub

@@ -276,14 +276,11 @@ Partial Public Class ScreenSaverForm
     ' Retrieve the current screen as a bitmap ref
     Public Function GetBackgroundImage() As Bitmap
 
-        Dim SourceBitmap As Bitmap = Nothing
-
         Dim myBounds As Rectangle = _HomeScreen.Bounds
         ' Copies only this screen. Bounds are virtual-desktop coordinates, so X and Y are negative
         ' for screens left of or above the primary.
-        SourceBitmap = New Bitmap(myBounds.Width, myBounds.Height, Imaging.PixelFormat.Format32bppArgb)
-        Dim tmpGraph As Graphics = Graphics.FromImage(SourceBitmap)
-        Using tmpGraph
+        Dim SourceBitmap As New Bitmap(myBounds.Width, myBounds.Height, Imaging.PixelFormat.Format32bppArgb)
+        Using tmpGraph As Graphics = Graphics.FromImage(SourceBitmap)
             ' libgdiplus leaves a new bitmap at 0 DPI, where GDI+ gives it the screen's; Init sizes
             ' the photos from it.
             SourceBitmap.SetResolution(tmpGraph.DpiX, tmpGraph.DpiY)
@@ -496,7 +493,7 @@ Partial Public Class ScreenSaverForm
 
             ' Font.Height is the line spacing in pixels and is passed here as the em size, so
             ' captions render somewhat larger than CaptionSize points.
-            imageCaption.AddString(originalPhoto.Caption, captionFont.FontFamily, Fix(captionFont.Style), captionFont.Height, imageCaptionRect, _CaptionFormat)
+            imageCaption.AddString(originalPhoto.Caption, captionFont.FontFamily, captionFont.Style, captionFont.Height, imageCaptionRect, _CaptionFormat)
             g.FillPath(captionBrush, imageCaption)
             captionFont.Dispose()
             captionBrush.Dispose()
@@ -696,7 +693,7 @@ Partial Public Class ScreenSaverForm
 
             infoPath.AddString(_InfoText, _
                                info.FontFamily, _
-                               Fix(CType(info.Style, Integer)), info.Height, _
+                               info.Style, info.Height, _
                                infoRect, _
                                infoFormat)
 

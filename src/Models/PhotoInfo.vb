@@ -102,11 +102,11 @@ Public Class PhotoInfo
         If ScaleV > ScaleH AndAlso CropToFit Then
             ' crop to height
             Scale = ScaleV
-            HorzOffset = CShort(Fix((Width - SWidth * Scale) / 2))
+            HorzOffset = Fix((Width - SWidth * Scale) / 2)
         Else
             ' crop to width
             Scale = ScaleH
-            VertOffset = CShort(Fix((Height - SHeight * Scale) / 2))
+            VertOffset = Fix((Height - SHeight * Scale) / 2)
         End If
 
         ' Calculate new dimensions
@@ -137,17 +137,14 @@ Public Class PhotoInfo
     Private Sub GetPhotoCaption()
         If Not String.IsNullOrEmpty(_Caption) Then Exit Sub
 
-        Dim STR As String
-        STR = My.Settings.CaptionFormat.ToLower
-
-        Select Case STR
+        Select Case My.Settings.CaptionFormat.ToLower
             Case "none"
                 ' A space, not an empty string, so the guard above treats the caption as set.
                 _Caption = " "
             Case "date"
                 _Caption = _DateTaken
             Case "caption"
-                Call SetCaption()
+                SetCaption()
             Case "caption + date"
                 If String.IsNullOrEmpty(_Caption) Then
                     SetCaption()
@@ -187,7 +184,7 @@ Public Class PhotoInfo
         Dim MyFileStream As FileStream = FI.OpenRead
 
 
-        Dim LengthOfFile As Integer = CInt(Fix(MyFileStream.Length))
+        Dim LengthOfFile As Integer = CInt(MyFileStream.Length)
 
 
         Dim MyFileBuffer(LengthOfFile - 1) As Byte
@@ -196,7 +193,6 @@ Public Class PhotoInfo
         Try
             ' Rewinds after the read above, which left the stream at its end.
             MyFileStream.Position = 0
-            Dim bdFrame As New Uri(_Filename)
             Dim bdDecoder As New JpegBitmapDecoder(MyFileStream, BitmapCreateOptions.PreservePixelFormat, BitmapCacheOption.Default)
 
             Dim myBitmapMetadata As BitmapMetadata = DirectCast((bdDecoder.Frames(0).Metadata), BitmapMetadata)
