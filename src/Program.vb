@@ -291,17 +291,17 @@ Friend NotInheritable Class Program
             If myArray.Length >= 2 Then myItem.BottomText = myArray(1)
 
             'make sure top text has quotes
-            If Not myItem.TopText.StartsWith(Chr(34)) Then
-                myItem.TopText = Chr(34) & myItem.TopText
+            If Not myItem.TopText.StartsWith(ControlChars.Quote) Then
+                myItem.TopText = ControlChars.Quote & myItem.TopText
             End If
-            If Not myItem.TopText.EndsWith(Chr(34)) Then
-                myItem.TopText = myItem.TopText & Chr(34)
+            If Not myItem.TopText.EndsWith(ControlChars.Quote) Then
+                myItem.TopText = myItem.TopText & ControlChars.Quote
             End If
 
             ' This collapse runs after the wrapping, so a quote that already had a quote mark
             ' at one end is not left with a doubled mark.
-            myItem.TopText = myItem.TopText.Replace(Chr(34) & Chr(34), Chr(34))
-            myItem.BottomText = myItem.BottomText.Replace(Chr(34) & Chr(34), Chr(34))
+            myItem.TopText = myItem.TopText.Replace(ControlChars.Quote & ControlChars.Quote, ControlChars.Quote)
+            myItem.BottomText = myItem.BottomText.Replace(ControlChars.Quote & ControlChars.Quote, ControlChars.Quote)
 
             CustomQuotes.Add(myItem)
         Next
@@ -323,15 +323,15 @@ Friend NotInheritable Class Program
             myItem.TopText = myItem.TopText.Replace("ý", Environment.NewLine)
 
             'make sure top text has quotes
-            If Not myItem.TopText.StartsWith(Chr(34)) Then
-                myItem.TopText = Chr(34) & myItem.TopText
+            If Not myItem.TopText.StartsWith(ControlChars.Quote) Then
+                myItem.TopText = ControlChars.Quote & myItem.TopText
             End If
-            If Not myItem.TopText.EndsWith(Chr(34)) Then
-                myItem.TopText = myItem.TopText & Chr(34)
+            If Not myItem.TopText.EndsWith(ControlChars.Quote) Then
+                myItem.TopText = myItem.TopText & ControlChars.Quote
             End If
 
             myItem.TopText = String.Format("word of the day:{0}{1}", Environment.NewLine, myItem.TopText)
-            myItem.TopText = myItem.TopText.Replace(Chr(34) & Chr(34), Chr(34))
+            myItem.TopText = myItem.TopText.Replace(ControlChars.Quote & ControlChars.Quote, ControlChars.Quote)
             Words.Add(myItem)
         Next
 
@@ -344,7 +344,7 @@ Friend NotInheritable Class Program
         Dim myEvents() As String = My.Resources.Events.Split(New String() {vbLf, vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
         For Each myEvent As String In myEvents
             Dim myItem As New DisplayItem
-            Dim myArray As String() = myEvent.Split(Chr(9)) 'the delimiter is asci # 9 , or Tab!
+            Dim myArray As String() = myEvent.Split(ControlChars.Tab)
             Dim Day, Month, Year As Int32
 
             Int32.TryParse(myArray(0), Day)
@@ -357,11 +357,11 @@ Friend NotInheritable Class Program
             myItem.BottomText = myArray(3)
             myItem.BottomText = myItem.BottomText.Replace("ý", Environment.NewLine)
 
-            If Not myItem.BottomText.StartsWith(Chr(34)) Then
-                myItem.BottomText = Chr(34) & myItem.BottomText
+            If Not myItem.BottomText.StartsWith(ControlChars.Quote) Then
+                myItem.BottomText = ControlChars.Quote & myItem.BottomText
             End If
-            If Not myItem.BottomText.EndsWith(Chr(34)) Then
-                myItem.BottomText = myItem.BottomText & Chr(34)
+            If Not myItem.BottomText.EndsWith(ControlChars.Quote) Then
+                myItem.BottomText = myItem.BottomText & ControlChars.Quote
             End If
 
             Dim YearString As String
@@ -374,7 +374,7 @@ Friend NotInheritable Class Program
             End If
 
 
-            myItem.BottomText = myItem.BottomText.Replace(Chr(34) & Chr(34), Chr(34))
+            myItem.BottomText = myItem.BottomText.Replace(ControlChars.Quote & ControlChars.Quote, ControlChars.Quote)
             ' The text comes first, so an entry reads as the quoted text followed by "[in the
             ' year 1969]".
             myItem.BottomText = String.Format("{1} [in the year {0}]", YearString, myItem.BottomText)
@@ -394,7 +394,7 @@ Friend NotInheritable Class Program
 
             Dim myItem As New DisplayItem
 
-            Dim myArray As String() = myQuote.Split(Chr(9)) 'the delimiter is asci # 9 , or Tab!
+            Dim myArray As String() = myQuote.Split(ControlChars.Tab)
 
             myItem.TopText = myArray(0)
             myItem.TopText = myItem.TopText.Replace("ý", Environment.NewLine)
@@ -402,15 +402,15 @@ Friend NotInheritable Class Program
 
 
             'make sure top text has quotes
-            If Not myItem.TopText.StartsWith(Chr(34)) Then
-                myItem.TopText = Chr(34) & myItem.TopText
+            If Not myItem.TopText.StartsWith(ControlChars.Quote) Then
+                myItem.TopText = ControlChars.Quote & myItem.TopText
             End If
-            If Not myItem.TopText.EndsWith(Chr(34)) Then
-                myItem.TopText = myItem.TopText & Chr(34)
+            If Not myItem.TopText.EndsWith(ControlChars.Quote) Then
+                myItem.TopText = myItem.TopText & ControlChars.Quote
             End If
 
-            myItem.TopText = myItem.TopText.Replace(Chr(34) & Chr(34), Chr(34))
-            myItem.BottomText = myItem.BottomText.Replace(Chr(34) & Chr(34), Chr(34))
+            myItem.TopText = myItem.TopText.Replace(ControlChars.Quote & ControlChars.Quote, ControlChars.Quote)
+            myItem.BottomText = myItem.BottomText.Replace(ControlChars.Quote & ControlChars.Quote, ControlChars.Quote)
 
             Quotes.Add(myItem)
 

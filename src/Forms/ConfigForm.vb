@@ -295,13 +295,13 @@ Public Class ConfigForm
 
     Private Function GetColors() As String()
         'Loop through all enums of KnownColor and get their names
-        'that correspond to actual colors(greater than 27), not default ones like Control, etc.
+        'that correspond to actual colors(after Transparent), not default ones like Control, etc.
         Dim colors As New List(Of String)
         Dim enumitem As String
-        Dim KnownColor As System.Drawing.KnownColor
+        Dim itemColor As System.Drawing.KnownColor
         For Each enumitem In [Enum].GetNames(GetType(System.Drawing.KnownColor))
-            KnownColor = DirectCast([Enum].Parse(GetType(System.Drawing.KnownColor), enumitem), System.Drawing.KnownColor)
-            If KnownColor > 27 Then
+            itemColor = DirectCast([Enum].Parse(GetType(System.Drawing.KnownColor), enumitem), System.Drawing.KnownColor)
+            If itemColor > System.Drawing.KnownColor.Transparent Then
                 colors.Add(enumitem)
             End If
         Next
